@@ -104,10 +104,10 @@ Public Class form1Tests
     Public Sub Alterar_GravaNovosValoresNoCodigo()
         preencher("2", "Bruno Silva", "bs@email.com")
         clicar("btnAlterar", DialogResult.Yes)
-        Dim linha As DataRow = contatos().Rows(1)
-        Assert.Equal("Bruno Silva", linha("nome"))
-        Assert.Equal("bs@email.com", linha("email"))
-        Assert.Equal("Ana", contatos().Rows(0)("nome"))
+        Dim tabela As DataTable = contatos()
+        Assert.Equal("Bruno Silva", tabela.Rows(1)("nome"))
+        Assert.Equal("bs@email.com", tabela.Rows(1)("email"))
+        Assert.Equal("Ana", tabela.Rows(0)("nome"))
         Assert.Equal("Bruno Silva", CType(controle("dgvContatos"), DataGridView).Rows(1).Cells(1).Value)
     End Sub
 
@@ -115,8 +115,9 @@ Public Class form1Tests
     Public Sub Excluir_ApagaContatoDoCodigo()
         preencher("1", "", "")
         clicar("btnExcluir", DialogResult.Yes)
-        Assert.Equal(1, contatos().Rows.Count)
-        Assert.Equal("Bruno", contatos().Rows(0)("nome"))
+        Dim tabela As DataTable = contatos()
+        Assert.Equal(1, tabela.Rows.Count)
+        Assert.Equal("Bruno", tabela.Rows(0)("nome"))
         Assert.Equal(1, linhasDaGrade())
     End Sub
 
@@ -148,8 +149,9 @@ Public Class form1Tests
         Assert.Equal({"Informe os valores para Id, nome e email do contato a ser alterado"}, clicar("btnAlterar"))
         preencher("", "Ana", "ana@email.com")
         Assert.Equal({"Selecione um contato para excluir."}, clicar("btnExcluir"))
-        Assert.Equal(2, contatos().Rows.Count)
-        Assert.Equal("Ana", contatos().Rows(0)("nome"))
+        Dim tabela As DataTable = contatos()
+        Assert.Equal(2, tabela.Rows.Count)
+        Assert.Equal("Ana", tabela.Rows(0)("nome"))
     End Sub
 
     <Fact>
@@ -159,8 +161,9 @@ Public Class form1Tests
         clicar("btnAlterar", DialogResult.No)
         clicar("btnExcluir", DialogResult.No)
         clicar("btnSair", DialogResult.No)
-        Assert.Equal(2, contatos().Rows.Count)
-        Assert.Equal("Ana", contatos().Rows(0)("nome"))
+        Dim tabela As DataTable = contatos()
+        Assert.Equal(2, tabela.Rows.Count)
+        Assert.Equal("Ana", tabela.Rows(0)("nome"))
         Assert.False(tela.IsDisposed)
     End Sub
 
