@@ -93,9 +93,8 @@ Public Class form1
 
     ''' <summary>
     ''' Fills the edit boxes from the row being entered. Columns are read by position, so the first
-    ''' three columns of selecionarDados must be code, name and e-mail in that order. Any failure
-    ''' here, such as a cell that cannot be turned into text, is swallowed and leaves the boxes
-    ''' partly filled.
+    ''' three columns of selecionarDados must be code, name and e-mail in that order. A null cell
+    ''' gives an empty box; any other failure here is swallowed and leaves the boxes partly filled.
     ''' </summary>
     Private Sub dgvContatos_CellEnter(ByVal sender As Object, _
                                       ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) _
@@ -103,8 +102,8 @@ Public Class form1
         Try
             ' Atribuindo valores da linha selecionada nos controles da tela
             txtID.Text = dgvContatos.Rows(e.RowIndex).Cells(0).Value
-            txtNome.Text = dgvContatos.Rows(e.RowIndex).Cells(1).Value
-            txtEmail.Text = dgvContatos.Rows(e.RowIndex).Cells(2).Value
+            txtNome.Text = Convert.ToString(dgvContatos.Rows(e.RowIndex).Cells(1).Value)
+            txtEmail.Text = Convert.ToString(dgvContatos.Rows(e.RowIndex).Cells(2).Value)
         Catch ex As Exception
             ' Ignorando exceções
         End Try
@@ -171,16 +170,16 @@ Public Class form1
     ''' </summary>
     Private Sub btnAlterar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlterar.Click
 
-        ' Valida se foram informados valores para Nome e Email do contato
-        If txtNome.Text <> String.Empty AndAlso _
+        ' Valida se foram informados valores para Id, Nome e Email do contato
+        If txtID.Text <> String.Empty AndAlso _
+            txtNome.Text <> String.Empty AndAlso _
             txtEmail.Text <> String.Empty Then
 
             'Solicitar confirmação de alteração do contato
             If MessageBox.Show("Deseja alterar os dados deste contato ?", "Alterar", _
                                 MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk) = _
                                 Windows.Forms.DialogResult.Yes Then
-                ' Only name and e-mail are checked above; the record changed is whichever Id txtID
-                ' holds.
+                ' The record changed is whichever Id txtID holds.
                 Try
 
                     'Definindo string SQL que será executada para alterar os dados
